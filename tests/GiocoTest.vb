@@ -13,6 +13,30 @@ Public Class GiocoTest
         GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(t, {EventArgs.Empty})
     End Sub
 
+    ' Runs azione while a timer answers each modal box it opens: an input box gets nome and is
+    ' confirmed, the others are closed. Returns each box's message, or its class for other forms.
+    Private Shared Function Rispondi(ByVal azione As Action, Optional ByVal nome As String = "") As List(Of String)
+        Dim testi As New List(Of String)
+        Dim t As New Timer With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms
+                                   If f.Modal And f.Visible Then
+                                       Dim messaggio = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                                       testi.Add(If(messaggio Is Nothing, f.GetType().Name, messaggio.GetValue(f)))
+                                       For Each c In f.Controls.OfType(Of TextBox)()
+                                           c.Text = nome
+                                       Next
+                                       If f.AcceptButton Is Nothing Then f.Close() Else f.AcceptButton.PerformClick()
+                                       Exit For
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        azione()
+        t.Dispose()
+        Return testi
+    End Function
+
     Private Shared Function Apri() As Form1
         Dim f As New Form1
         f.Show()
@@ -56,6 +80,54 @@ Public Class GiocoTest
             Dim prima As Integer = Campo(f, "y")(0)
             Scatta(f.Timer1)
             Assert.Equal(prima + 30, Campo(f, "y")(0))
+        End Using
+    End Sub
+
+    <Fact> Sub ParolaScrittaSegnaIPunti()
+        Module1.Punteggio = 0
+        Using f = Apri()
+            f.MenuItem5.PerformClick()
+            Scatta(f.Timer1)
+            Dim s() As String = Campo(f, "s"), y() As Integer = Campo(f, "y")
+            f.TextDisplay.Text = s(0).ToUpper
+            Assert.Equal("0", f.Label1.Text)
+            f.TextDisplay.Text = s(1) & " "
+            Assert.Equal("3", f.Label1.Text)
+            Assert.Equal("", f.TextDisplay.Text)
+            Assert.Equal({25, 10, 25}, y)
+            Assert.Equal(3, s(1).Length)
+        End Using
+    End Sub
+
+    <Fact> Sub ParolaSullaBarraFaPerdere()
+        Module1.Punteggio = 7
+        Using f = Apri()
+            f.MenuItem5.PerformClick()
+            Campo(f, "y")(1) = f.PictureBox1.Top - 20
+            Assert.Equal({"Hai perso"}, Rispondi(Sub() Scatta(f.Timer1)))
+            Assert.False(f.Timer1.Enabled Or f.Timer2.Enabled)
+            Assert.Equal(0, Module1.Punteggio)
+            f.TextDisplay.Text = Campo(f, "s")(0)
+            Assert.Equal("1", f.Label1.Text)
+        End Using
+    End Sub
+
+    <Fact> Sub ProvaATempoFinisceColDiploma()
+        File.Delete("albo")
+        Using f = Apri()
+            Rispondi(Sub() f.MenuItem11.PerformClick(), "Verdi")
+            Assert.Equal("Verdi", Module1.Nome)
+            For livello = 2 To 10
+                Scatta(f.Timer2)
+                For Each parola As String In Campo(f, "s")
+                    Assert.Equal(livello, parola.Length)
+                Next
+            Next
+            Module1.Punteggio = 57
+            Dim testi = Rispondi(Sub() Scatta(f.Timer2))
+            Assert.Equal("Nome: Verdi; punteggio: 5" & vbNewLine, File.ReadAllText("albo"))
+            Assert.False(f.Timer1.Enabled Or f.Timer2.Enabled)
+            Assert.Equal({"Complimenti," & vbNewLine & "hai superato il TEST!", "diploma"}, testi)
         End Using
     End Sub
 
