@@ -118,7 +118,9 @@ Public Class GiocoTest
             Rispondi(Sub() f.MenuItem11.PerformClick(), "Verdi")
             Assert.Equal("Verdi", Module1.Nome)
             For livello = 2 To 10
+                f.TextDisplay.Text = "?"
                 Scatta(f.Timer2)
+                Assert.Equal("", f.TextDisplay.Text)
                 For Each parola As String In Campo(f, "s")
                     Assert.Equal(livello, parola.Length)
                 Next
