@@ -338,9 +338,9 @@ Public Class Form1
             myStreamWriter.Flush()
             'close 
             myStreamWriter.Close()
-            MessageBox.Show("Complimenti," & vbNewLine & "hai superato il TEST!")
             Timer1.Enabled = False
             Timer2.Enabled = False
+            MessageBox.Show("Complimenti," & vbNewLine & "hai superato il TEST!")
             Dim F As New diploma
             F.ShowDialog(Me.Owner)
         Else

@@ -13,23 +13,21 @@ Public Class GiocoTest
         GetType(Timer).GetMethod("OnTick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(t, {EventArgs.Empty})
     End Sub
 
-    ' Runs azione while a timer answers each modal box it opens: an input box gets nome and is
-    ' confirmed, the others are closed. Returns each box's message, or its class for other forms.
+    ' Runs azione while a timer answers each modal box it opens, the newest first: an input box
+    ' gets nome and is confirmed, the others are closed. Returns each box's message, or its class
+    ' for other forms.
     Private Shared Function Rispondi(ByVal azione As Action, Optional ByVal nome As String = "") As List(Of String)
         Dim testi As New List(Of String)
         Dim t As New Timer With {.Interval = 100}
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms
-                                   If f.Modal And f.Visible Then
-                                       Dim messaggio = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                       testi.Add(If(messaggio Is Nothing, f.GetType().Name, messaggio.GetValue(f)))
-                                       For Each c In f.Controls.OfType(Of TextBox)()
-                                           c.Text = nome
-                                       Next
-                                       If f.AcceptButton Is Nothing Then f.Close() Else f.AcceptButton.PerformClick()
-                                       Exit For
-                                   End If
+                               Dim f = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(a) a.Modal And a.Visible)
+                               If f Is Nothing Then Return
+                               Dim messaggio = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                               testi.Add(If(messaggio Is Nothing, f.GetType().Name, messaggio.GetValue(f)))
+                               For Each c In f.Controls.OfType(Of TextBox)()
+                                   c.Text = nome
                                Next
+                               If f.AcceptButton Is Nothing Then f.Close() Else f.AcceptButton.PerformClick()
                            End Sub
         t.Start()
         azione()
@@ -126,6 +124,8 @@ Public Class GiocoTest
                 Next
             Next
             Module1.Punteggio = 57
+            Campo(f, "y")(0) = f.PictureBox1.Top - 20
+            f.Timer1.Interval = 1
             Dim testi = Rispondi(Sub() Scatta(f.Timer2))
             Assert.Equal("Nome: Verdi; punteggio: 5" & vbNewLine, File.ReadAllText("albo"))
             Assert.False(f.Timer1.Enabled Or f.Timer2.Enabled)
