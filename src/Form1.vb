@@ -113,9 +113,12 @@ Public Class Form1
 
         End Try
 
-        ' With no arguments Split breaks on any whitespace, so the file may hold words on one line
-        ' or one per line.
-        tre = SO.Split
+        ' With no words read, the current list and falling words stay.
+        If String.IsNullOrWhiteSpace(SO) Then Exit Sub
+
+        ' With no separators Split breaks on any whitespace, and empty entries are dropped, so the
+        ' file may hold words on one line or one per line, with any line ends.
+        tre = SO.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Upper bound for the random index in DaiParola.
         Num3 = tre.Length
@@ -181,6 +184,7 @@ Public Class Form1
             End If
 
         Next
+        g.Dispose()
     End Sub
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
@@ -243,7 +247,7 @@ Public Class Form1
         NumLettere = 1
         CaricaFile(NumLettere)
         Timer1.Enabled = True
-        myFont = New Font("Verdana", FontSz + NumLettere, FontStyle.Regular)
+        myFont = New Font("Verdana", FontSz - NumLettere, FontStyle.Regular)
         Timer2.Interval = 60000
         Timer2.Enabled = True
         Punteggio = 0

@@ -20,10 +20,10 @@ Public Class WinRes
     ''' </summary>
     Public Declare Auto Function PlaySound Lib "winmm.dll" _
     (ByVal resource() As Byte, ByVal hModule As IntPtr, _
-      ByVal dwFlags As Int64) As Int64
+      ByVal dwFlags As Integer) As Integer
 
     Public Declare Auto Function PlaySound Lib "winmm.dll" _
     (ByVal soundName As String, ByVal hModule As IntPtr, _
-     ByVal dwFlags As Int64) As Int64
+     ByVal dwFlags As Integer) As Integer
 
 End Class

@@ -3,7 +3,7 @@
    there and names it on standard error. */
 #include <stdio.h>
 
-long PlaySound(const char *name, void *module, long flags)
+int PlaySound(const char *name, void *module, unsigned int flags)
 {
     char path[4096];
     char *p;

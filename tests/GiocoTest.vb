@@ -57,6 +57,23 @@ Public Class GiocoTest
                 Assert.Contains(parola, tre)
                 Assert.Equal(3, parola.Length)
             Next
+            ' A missing list keeps the falling words; a list with CRLF line ends gives no empty word.
+            Dim parole() As String = CType(Campo(f, "s"), String()).Clone()
+            File.Move("parole/sei.txt", "sei.txt")
+            Try
+                Assert.Equal({"Al momento il file " & ChrW(232) & " vuoto"}, Rispondi(Sub() f.MenuItem8.PerformClick()))
+            Finally
+                File.Move("sei.txt", "parole/sei.txt")
+            End Try
+            Assert.Equal(parole, Campo(f, "s"))
+            Dim due = File.ReadAllText("parole/due.txt")
+            File.WriteAllText("parole/due.txt", due.Replace(" ", vbCrLf) & vbCrLf)
+            Try
+                f.MenuItem4.PerformClick()
+            Finally
+                File.WriteAllText("parole/due.txt", due)
+            End Try
+            Assert.DoesNotContain("", CType(Campo(f, "tre"), String()))
         End Using
     End Sub
 
