@@ -56,8 +56,8 @@ Public Class Form1
     Dim myForeBrush As Brush = Brushes.Black
     Dim textHeight As Single
 
-    Dim tre() As String
-    Dim Num3 As Integer
+    Dim Parole() As String
+    Dim NumParole As Integer
     Private NumLettere As Integer
     Private SoundFileName As String
     Dim RS As New WinRes
@@ -118,10 +118,10 @@ Public Class Form1
 
         ' With no separators Split breaks on any whitespace, and empty entries are dropped, so the
         ' file may hold words on one line or one per line, with any line ends.
-        tre = SO.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
+        Parole = SO.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Upper bound for the random index in DaiParola.
-        Num3 = tre.Length
+        NumParole = Parole.Length
 
         For i = 0 To 2
             DaiParola(i)
@@ -135,8 +135,8 @@ Public Class Form1
         ' Reseeds from the system timer on every call.
         Randomize()
         ' Rnd is in [0, 1) and the Integer assignment rounds, so with 5 words j runs 0 to 4.
-        j = Rnd() * (Num3 - 1)
-        s(numero) = tre(j)
+        j = Rnd() * (NumParole - 1)
+        s(numero) = Parole(j)
         ' Restarts the slot near the top of the form.
         y(numero) = 10
 

@@ -3,7 +3,7 @@
 ''' </summary>
 Public Class GiocoTest
 
-    ' Reads one of Form1's private arrays: s (the falling words) or y (their heights).
+    ' Reads one of Form1's private arrays: s (the falling words), y (their heights) or Parole (the loaded list).
     Private Shared Function Campo(ByVal f As Form1, ByVal nome As String) As Object
         Return GetType(Form1).GetField(nome, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)
     End Function
@@ -73,7 +73,7 @@ Public Class GiocoTest
             Finally
                 File.WriteAllText("parole/due.txt", due)
             End Try
-            Assert.DoesNotContain("", CType(Campo(f, "tre"), String()))
+            Assert.DoesNotContain("", CType(Campo(f, "Parole"), String()))
         End Using
     End Sub
 
