@@ -68,7 +68,7 @@ Public Class Form1
     ''' </summary>
     Sub CaricaFile(ByVal Lunghezza_parola As Integer)
 
-        Dim percorso, SO As String
+        Dim percorso, testo As String
         ' Only 1 to 11 have a list; 11 covers every longer word.
         Select Case Lunghezza_parola
             Case 1
@@ -98,9 +98,7 @@ Public Class Form1
         Try
             sr = File.OpenText(percorso)
             'legge l'intero file
-            Dim s1 As String
-            s1 = sr.ReadToEnd()
-            SO = s1
+            testo = sr.ReadToEnd()
 
 
         Catch ex As Exception
@@ -114,11 +112,11 @@ Public Class Form1
         End Try
 
         ' With no words read, the current list and falling words stay.
-        If String.IsNullOrWhiteSpace(SO) Then Exit Sub
+        If String.IsNullOrWhiteSpace(testo) Then Exit Sub
 
         ' With no separators Split breaks on any whitespace, and empty entries are dropped, so the
         ' file may hold words on one line or one per line, with any line ends.
-        Parole = SO.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
+        Parole = testo.Split(New Char() {}, StringSplitOptions.RemoveEmptyEntries)
 
         ' Upper bound for the random index in DaiParola.
         NumParole = Parole.Length
